@@ -143,7 +143,7 @@ Public Class frmMain
             i = Get_Sys_ORCA2()
 
             'ヘルプ
-            mnuHelpManual.Enabled = File.Exists(Get_AppPath() & "\manual.pdf")
+            mnuHelpManual.Enabled = File.Exists(Get_AppPath2() & "\manual.pdf")
 
             '初回起動設定用
             If strORCAIPAddress.Length = 0 Then
