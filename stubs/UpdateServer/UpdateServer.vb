@@ -11,7 +11,9 @@ Module UpdateServer
         Do
             Using client As System.Net.Sockets.TcpClient = listener.AcceptTcpClient(), stream As System.Net.Sockets.NetworkStream = client.GetStream()
                 Dim reader As New System.IO.StreamReader(stream)
-                Dim strTarget As String = reader.ReadLine().Split(" "c)(1)
+                Dim strLine As String = reader.ReadLine()
+                If strLine Is Nothing Then Continue Do
+                Dim strTarget As String = strLine.Split(" "c)(1)
                 Do While reader.ReadLine() <> ""
                 Loop
                 Dim strPath As String = New Uri(New Uri("http://localhost/"), strTarget).AbsolutePath
