@@ -70,9 +70,9 @@ Module basCommon
     Public Function DGV2CSV(ByVal dgv As DataGridView, ByVal strFile As String) As Integer
         Try
             Using sw As New System.IO.StreamWriter(strFile, False, System.Text.Encoding.GetEncoding(932))
-                sw.WriteLine(String.Join(",", Get_Header(dgv).Select(Function(s) """" & s.Replace("""", """""") & """")))
+                sw.WriteLine(CSV_Line(Get_Header(dgv)))
                 For Each r As DataGridViewRow In dgv.Rows
-                    sw.WriteLine(String.Join(",", Get_Row(r).Select(Function(s) """" & s.Replace("""", """""") & """")))
+                    sw.WriteLine(CSV_Line(Get_Row(r)))
                 Next
             End Using
             Return 0
@@ -102,6 +102,10 @@ Module basCommon
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return 1
         End Try
+    End Function
+
+    Private Function CSV_Line(ByVal strValues() As String) As String
+        Return String.Join(",", strValues.Select(Function(s) """" & s.Replace("""", """""") & """"))
     End Function
 
     Private Function Get_Header(ByVal dgv As DataGridView) As String()
