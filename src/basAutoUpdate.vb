@@ -28,6 +28,7 @@ Module basAutoUpdate
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             rtn = 1
         End Try
 
@@ -46,11 +47,11 @@ Module basAutoUpdate
         Dim result As String
 
         Try
-            Dim wc As New System.Net.WebClient
+            Using wc As New System.Net.WebClient
 
-            wc.Encoding = System.Text.Encoding.GetEncoding(932)
-            result = wc.DownloadString(strUpdateURL)
-            wc.Dispose()
+                wc.Encoding = System.Text.Encoding.GetEncoding(932)
+                result = wc.DownloadString(strUpdateURL)
+            End Using
 
             st = result.IndexOf("Ver-", 0)
             If st >= 0 Then
@@ -58,7 +59,7 @@ Module basAutoUpdate
                 s = result.Substring(st, ed - st)
             End If
 
-            If s <> strAppVer Then
+            If s.Length > 0 AndAlso s <> strAppVer Then
                 rtn = True
                 strUpdate_Version = s
             Else
@@ -66,7 +67,7 @@ Module basAutoUpdate
             End If
 
         Catch ex As Exception
-            rtn = False
+            Throw
         End Try
         Return rtn
     End Function
@@ -92,13 +93,15 @@ Module basAutoUpdate
             If sRtn.Length = 0 Then
                 rtn = 0
             Else
-                'ダウンロードに失敗した場合は、ファイル名を元に戻す
+                'ダウンロードに失敗した場合は、途中まで書かれたファイルを消して、ファイル名を元に戻す
+                If File_Found(strPath + exename + ".exe") Then System.IO.File.Delete(strPath + exename + ".exe")
                 System.IO.File.Move(strPath + exename + ".old", strPath + exename + ".exe")
                 MessageBox.Show(sRtn, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 rtn = 1
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             rtn = 1
         End Try
 

@@ -28,6 +28,7 @@ Public Class frmMain
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -104,7 +105,9 @@ Public Class frmMain
             strSort = " ORDER BY SUBSTR(ptnum,LENGTH(ptnum)-2+1,LENGTH(ptnum)),ptnum,syubyoflg DESC,sryymd"
         End If
         strWW = strWhere & strReceWhere & strSort
+        cmdSearch.Enabled = False
         i = Set_Data(strWW)
+        cmdSearch.Enabled = True
     End Sub
 
 
@@ -170,7 +173,7 @@ Public Class frmMain
             End If
 
         Catch ex As Exception
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("ORCAに接続できません。", "ORCA接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 NpgsqlConnOpen = False
             Else

@@ -130,6 +130,8 @@ Public Class RuleTests
             File.WriteAllText(strDir & "/update/ORCA_Riha_Byomei.html", "<p>Ver-9.0.0.1 は公開中です</p>", enc)
             Assert.True(Check_Update())
             Assert.Equal("Ver-9.0.0.1", strUpdate_Version)
+            File.WriteAllText(strDir & "/update/ORCA_Riha_Byomei.html", "<p>メンテナンス中です</p>", enc)
+            Assert.False(Check_Update())
         Finally
             server.Kill()
             System.Net.WebRequest.DefaultWebProxy = Nothing
