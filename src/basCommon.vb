@@ -12,7 +12,7 @@ Module basCommon
     Public strMemberHP As String = ""
     ' -1: not allowed to go on, 0: on trial, 1: pass accepted
     Public intUserComplet As Integer = -1
-    Public intDedbugMode As Integer = 0
+    Public intDebugMode As Integer = 0
     Public strStartUpCommand As String = ""
 
     ''' <summary>The program's folder, without a trailing "\".</summary>

@@ -132,7 +132,7 @@ Public Class frmMain
             strCMD = Get_CommandLine()
             If strCMD.Length > 0 AndAlso strCMD.IndexOf("Debug55") >= 0 Then
                 intUserComplet = 1
-                intDedbugMode = 1
+                intDebugMode = 1
                 strCMD = strCMD.Replace("Debug55", "").Trim()
             End If
             strStartUpCommand = strCMD
