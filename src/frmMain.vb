@@ -10,7 +10,7 @@ Public Class frmMain
         Me.Close()
     End Sub
 
-    Private Sub cmbOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOut.Click
+    Private Sub cmdOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOut.Click
         Dim i As Integer
         Dim cFILE As String
         Dim strFile As String
