@@ -35,7 +35,7 @@ Public Class frmMain
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
 
         Dim i As Integer
-        Dim intStartRow As Integer = 0
+        Dim intMode As Integer = 0
         Dim strKey() As String = Nothing
 
         If dgvData.Rows.Count = 0 Then
@@ -43,8 +43,8 @@ Public Class frmMain
             Exit Sub
         End If
         strPrinterName2 = strDefaultPrinter
-        If chkPreview.Checked = False Then intStartRow = 1
-        i = DGV2EXCEL4(XlsReportCtrl1, dgvData, Get_AppPath2() & "\リハビリ患者傷病名検索.xls", "リハビリ患者傷病名検索", 1, 40, strKey, 0, "", strKey, 0, intStartRow, "")
+        If chkPreview.Checked = False Then intMode = 1
+        i = DGV2EXCEL4(XlsReportCtrl1, dgvData, Get_AppPath2() & "\リハビリ患者傷病名検索.xls", "リハビリ患者傷病名検索", 1, 40, strKey, 0, "", strKey, 0, intMode, "")
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
