@@ -51,16 +51,13 @@ Public Class frmMain
         Dim i As Integer
         Dim strWW As String
         Dim strWhere As String = ""
-        Dim strWhere2 As String = ""
         Dim strReceWhere As String = ""
         Dim strSort As String = ""
-        Dim intSiharaiKubun As Integer = 0
 
         Dim strSryYM As String
         Dim strSryCdName As String
         Dim strJoken As String
         Dim strName As String
-        Dim strTenkiCode As String
         Dim strWW1 As String
 
         If txtSName.Text.Length = 0 Then
